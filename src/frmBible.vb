@@ -27,12 +27,12 @@ Public Class frmBible
         rtfBible.Font = New Font(face, siz)
 
         ' Each subfolder of the program folder is treated as one installed translation. Stripping
-        ' the startup path and the backslashes leaves the bare folder name, which is also what
-        ' BibleReader is given.
+        ' the startup path and the backslashes (slashes under Mono) leaves the bare folder name,
+        ' which is also what BibleReader is given.
         Dim dirs() As String = System.IO.Directory.GetDirectories(Application.StartupPath)
         For i As Integer = 0 To dirs.Length - 1
             dirs(i) = dirs(i).Replace(Application.StartupPath, "")
-            dirs(i) = dirs(i).Replace("\", "")
+            dirs(i) = dirs(i).Replace("\", "").Replace("/", "")
             lstBibles.Items.Add(dirs(i))
         Next
 
