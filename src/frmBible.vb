@@ -69,10 +69,11 @@ Public Class frmBible
             If chapter < 1 Then chapter = 1
             If verse < 1 Then verse = 1
             ' SelBook/SelChapter/SelVerse still hold the previous location here; they are updated
-            ' only after the text is shown. The lists are rebuilt only for the part that changed.
+            ' only after the text is shown. The chapter list is rebuilt when the book or chapter
+            ' changed, the verse list when any part changed.
             If SelBook <> book Then lstBooks.SelectedIndex = book - 1
-            If SelChapter <> chapter Then UpdateChapters(book - 1, chapter - 1) Else lstChapters.SelectedIndex = chapter - 1
-            If SelVerse <> verse Then UpdateVerses(book - 1, chapter - 1, verse - 1) Else lstVerses.SelectedIndex = verse - 1
+            If SelBook <> book Or SelChapter <> chapter Then UpdateChapters(book - 1, chapter - 1) Else lstChapters.SelectedIndex = chapter - 1
+            If SelBook <> book Or SelChapter <> chapter Or SelVerse <> verse Then UpdateVerses(book - 1, chapter - 1, verse - 1) Else lstVerses.SelectedIndex = verse - 1
 
             Dim vrs As String
 
@@ -608,11 +609,11 @@ Public Class frmBible
         Bible.StartRead(SelBook)
         ' Before chapter 1 it moves back one book. Book 1 is the lowest it goes.
         If cChap < 1 Then
-            cChap = Bible.GetChapterBounds(cBook)
             cBook = cBook - 1
             If cBook < 1 Then
                 cBook = 1
             End If
+            cChap = Bible.GetChapterBounds(cBook)
         End If
         Bible.EndRead()
         Bible.StartRead(SelBook)
@@ -635,11 +636,11 @@ Public Class frmBible
         If cVerse < 1 Then
             cChap = cChap - 1
             If cChap < 1 Then
-                cChap = Bible.GetChapterBounds(cBook)
                 cBook = cBook - 1
                 If cBook < 1 Then
                     cBook = 1
                 End If
+                cChap = Bible.GetChapterBounds(cBook)
             End If
             Bible.EndRead()
             Bible.StartRead(SelBook)
