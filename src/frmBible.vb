@@ -403,6 +403,7 @@ Public Class frmBible
         Dim vrs As String
         Dim vText As String
         For Each vrs In verses
+            vText = vText & VerseLine(vrs)
         Next
         Clipboard.SetDataObject(vText, True)
 
@@ -418,13 +419,22 @@ Public Class frmBible
             If lstSearchResults.GetItemChecked(i) Then
 
                 inp = lstSearchResults.GetItemText(lstSearchResults.Items.Item(i))
-
+                vText = vText & VerseLine(inp)
 
             End If
         Next
         Clipboard.SetDataObject(vText, True)
 
     End Sub
+
+    ' One line of a multi-verse copy, in the form CopyVerse gives: "verse text" Book c:v
+    Private Function VerseLine(ByVal ref As String) As String
+        ref = ref.Trim
+        Dim book As Integer = Bible.GetBookFromRef(ref, SelBook)
+        Dim chap As Integer = Bible.GetChapterFromRef(ref)
+        Dim vers As Integer = Bible.GetVerseFromRef(ref)
+        Return """" & Bible.GetVerseX(book, chap, vers) & """ " & Bible.DisplayReference(book, chap, vers) & vbCrLf
+    End Function
 
     Private Sub MenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem27.Click
         CopyVerses()
