@@ -61,6 +61,12 @@ Public Class frmOptions
         chkLineBreaks.Checked = True
     End Sub
 
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        ' Cancel closes without saving.
+        Me.DialogResult = DialogResult.Cancel
+        Me.Close()
+    End Sub
+
     Private Sub cmdBackcolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBackcolor.Click
         Dim ColorForm As New ColorDialog
 
