@@ -10,6 +10,9 @@ Friend Module TestBible
 
     Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
     Public ReadOnly BibleFolder As String = System.IO.Path.Combine(Folder, "Bible")
+    ' The settings' program name as eWord's own code gives it: under Mono, Application.ProductName
+    ' names the calling assembly's product when there is no entry assembly, as in the test host.
+    Public ReadOnly Product As String = GetType(frmBible).Assembly.GetName().Name
 
     Public Function NewBibleForm() As frmBible
         Dim form As New frmBible
