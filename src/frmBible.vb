@@ -56,7 +56,11 @@ Public Class frmBible
         If SelChapter < 1 Then SelChapter = 1
         If SelVerse < 1 Then SelVerse = 1
 
-        Me.DisplayVerse(SelBook, SelChapter, SelVerse)
+        ' Zeroing SelBook makes DisplayVerse treat the book as changed, so the lists are rebuilt for
+        ' the saved reference.
+        Dim bk As Integer = SelBook
+        SelBook = 0
+        Me.DisplayVerse(bk, SelChapter, SelVerse)
     End Sub
 
     Public Sub DisplayVerse(ByVal book As Integer, ByVal chapter As Integer, ByVal verse As Integer)
