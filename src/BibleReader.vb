@@ -18,6 +18,7 @@ Public Class BibleReader
         {"thee", "you"}, {"thou", "you"}, {"ye", "you"}, {"thy", "your"}, {"thine", "yours"},
         {"hath", "has"}, {"hast", "have"}, {"doth", "does"}, {"dost", "do"}, {"saith", "says"},
         {"art", "are"}, {"shalt", "shall"}, {"wilt", "will"}}
+    Private Shared ReadOnly OldWords As New Regex("\b(" & String.Join("|", ModernWords.Keys) & ")\b", RegexOptions.IgnoreCase)
 
     Public Sub New(ByVal name As String)
         BookFiles = System.IO.Directory.GetFiles(System.IO.Path.Combine(Application.StartupPath, name), "*.txt")
@@ -71,7 +72,7 @@ Public Class BibleReader
         StartRead(book)
         Dim text As String = Chapters(chapter - 1)(verse - 1)
         If CBool(GetSetting(Application.ProductName, "bible", "modern", CStr(False))) Then
-            text = Regex.Replace(text, "\b(" & String.Join("|", ModernWords.Keys) & ")\b", AddressOf ModernWord, RegexOptions.IgnoreCase)
+            text = OldWords.Replace(text, AddressOf ModernWord)
         End If
         Return text
     End Function
