@@ -43,7 +43,7 @@ Public Class frmOptions
         SaveSetting(Application.ProductName, "bible", "versemarkers", CStr(chkVerseMarkers.Checked))
         SaveSetting(Application.ProductName, "bible", "modern", CStr(chkModern.Checked))
 
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 
