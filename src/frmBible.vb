@@ -18,6 +18,7 @@ Public Class frmBible
 
     Private Sub frmBible_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Size = New System.Drawing.Size(GetSetting(Application.ProductName, "Window", "Width", "370"), GetSetting(Application.ProductName, "Window", "Height", "390"))
+        StartPosition = FormStartPosition.Manual
         Location = New System.Drawing.Point(GetSetting(Application.ProductName, "Window", "Left", Left), GetSetting(Application.ProductName, "Window", "Top", Top))
         ' Colours are stored as ARGB integers.
         rtfBible.BackColor = System.Drawing.Color.FromArgb(CInt(GetSetting(Application.ProductName, "colors", "backcolor", System.Drawing.SystemColors.Window.ToArgb)))
