@@ -192,6 +192,8 @@ BeginSearch:
 
         ' Book indexes start at 1, so entry 0 of BooksOfBible is never searched.
         For iBook = 1 To dataform.Bible.BooksOfBible.Length - 1
+            ' A books option limits the search to the books it names, stored in lower case.
+            If Not BooksToSearch Is Nothing AndAlso Array.IndexOf(BooksToSearch, dataform.Bible.BooksOfBible(iBook).ToLower) < 0 Then Continue For
             'Start
             dataform.Bible.StartRead(iBook)
 
@@ -300,6 +302,9 @@ BeginSearch:
                 If InStr(SearchString, constrainedword, cpm) Then Return False
             Next
         End If
+
+        ' With every word removed as too short there is no keyword, and no verse matches.
+        If Me.Keywords Is Nothing Then Return False
 
         For Each constrainedword In Me.Keywords
             If constrainedword.StartsWith("*") Then

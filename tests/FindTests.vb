@@ -40,6 +40,10 @@ Public Class FindTests
             Assert.Equal(New Object() {"Genesis 1:1", "Genesis 1:2"}, Search(form, "garden", Sub(o) o.txtExclude.Text = "river"))
             Assert.Empty(Search(form, "Garden", Sub(o) o.chkCaseSensative.Checked = True))
             Assert.Equal(3, Search(form, "Garden", Sub(o) o.chkCaseSensative.Checked = False).Length)
+            ' A books option searches only the books it names.
+            Dim finder As New Searcher
+            finder.StartSearch("river", "#words:any;#books:exodus,leviticus", form)
+            Assert.Equal(New Object() {"Exodus 1:2"}, form.lstSearchResults.Items.Cast(Of Object).ToArray())
         End Using
     End Sub
 
@@ -49,6 +53,12 @@ Public Class FindTests
             WhenShown(Sub(box) Find(Of Button)(box, "Yes").PerformClick())
             ' With "of" removed only "garden" is looked for.
             Assert.Equal(New Object() {"Genesis 1:1", "Genesis 1:2", "Genesis 1:3"}, Search(form, "of garden", Sub(o) o.opAnyWord.Checked = True))
+            ' With every word removed nothing is looked for, and nothing is found.
+            WhenShown(Sub(box)
+                          WhenShown(Sub(second) Find(Of Button)(second, "Yes").PerformClick())
+                          Find(Of Button)(box, "Yes").PerformClick()
+                      End Sub)
+            Assert.Empty(Search(form, "of in", Sub(o) o.opAnyWord.Checked = True))
         End Using
     End Sub
 
