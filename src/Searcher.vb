@@ -56,8 +56,9 @@ Public Class Searcher
 
                 For Each cmdword In cmdlist
 
-                    ' Options are matched in lower case, so exclude words and book names are
-                    ' stored in lower case too.
+                    ' Options are matched in lower case, so book names are stored in lower case
+                    ' too. Exclude words keep the case typed, for a case-sensitive search.
+                    Dim typed As String = cmdword
                     cmdword = cmdword.ToLower
 
                     If cmdword.StartsWith("#words:") Then
@@ -102,7 +103,8 @@ Public Class Searcher
                         Else
                         End If
                     ElseIf cmdword.StartsWith("#exclude:") Then
-                        cmdword = cmdword.Replace("#exclude:", "")
+                        cmdword = typed.Substring("#exclude:".Length)
+                        ExcludeList = Nothing
                         If cmdword.Length > 0 Then
                             delimiter = " ".ToCharArray()
                             ExcludeList = cmdword.Split(delimiter)
@@ -202,7 +204,8 @@ BeginSearch:
                 verse_bounds = dataform.Bible.GetVerseBounds(iBook, iChapter)
                 'Search text here
                 For iVerse = 1 To verse_bounds
-                    'Put verse here
+                    'Put verse here; a verse that cannot be read is left empty, not the one before
+                    verseX = ""
                     verseX = dataform.Bible.GetVerseX(iBook, iChapter, iVerse)
                     If SearchText(verseX) Then
                         'sucssess
@@ -271,6 +274,8 @@ BeginSearch:
             SearchString = SearchString.Replace(c, "")
         Next
         bad_chars = Nothing
+        ' Padded so a word at either end of the verse also stands between spaces.
+        SearchString = " " & SearchString & " "
 
         NumberOfMatches = 0
 
@@ -285,7 +290,7 @@ BeginSearch:
             For Each constrainedword In Me.ExcludeList
                 ' A leading or trailing "*" allows a partial match on that side; without it a
                 ' space is added. For example, the exclude word "lord" becomes " lord ", which
-                ' matches only between spaces.
+                ' matches only as a whole word.
                 If constrainedword.StartsWith("*") Then
                     constrainedword = constrainedword.Remove(0, 1)
                 Else
