@@ -56,6 +56,7 @@ Public Class frmOptions
         cmdBackcolor.BackColor = System.Drawing.SystemColors.Window
         cmdTextColor.BackColor = System.Drawing.SystemColors.WindowText
         cmdFont.Font = New Font(Me.Font.Name, 8)
+        cmdFont.Text = Me.Font.Name & ", " & CStr(8)
         chkModern.Checked = False
         chkVerseMarkers.Checked = True
         chkLineBreaks.Checked = True
