@@ -146,8 +146,8 @@ Public Class frmBible
             ComboBox1.Text = Bible.BooksOfBible(book) & " " & chapter & ":" & verse
             Dim currentStr As String = Bible.BooksOfBible(book) & " " & chapter & ":" & verse
             ' The history is one "|"-joined string compared without case. A reference already
-            ' contained in it, even inside a longer one, is not added again.
-            If InStr(VerseHistory, currentStr, CompareMethod.Text) = 0 Then
+            ' in it, between its "|" marks, is not added again.
+            If InStr("|" & VerseHistory, "|" & currentStr & "|", CompareMethod.Text) = 0 Then
                 VerseHistory = VerseHistory & currentStr & "|"
                 ComboBox1.Items.Add(currentStr)
             End If
