@@ -223,7 +223,8 @@ Public Class frmBible
         On Error Resume Next
         ' Closing and Disposed also call Unload, so it can run more than once; errors are ignored.
         Bible.Unload()
-        Dispose()
+        ' Close, not Dispose, so Closing saves the window and the passage as the close box does.
+        Close()
     End Sub
 
     Private Sub frmBible_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
