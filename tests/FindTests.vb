@@ -1,11 +1,12 @@
 Public Class FindTests
 
-    ' Runs a search as Find does, with the options set on a frmFind that is not shown.
-    Private Function Search(ByVal form As frmBible, ByVal query As String, ByVal setOptions As Action(Of frmFind)) As Object()
+    ' Runs a search as Find does, with the options set on a frmFind that is not shown and any
+    ' further options the dialog has no control for.
+    Private Function Search(ByVal form As frmBible, ByVal query As String, ByVal setOptions As Action(Of frmFind), Optional ByVal more As String = "") As Object()
         Using options As New frmFind
             setOptions(options)
             Dim finder As New Searcher
-            finder.StartSearch(query, form.GenerateCmd(options), form)
+            finder.StartSearch(query, form.GenerateCmd(options) & more, form)
         End Using
         Return form.lstSearchResults.Items.Cast(Of Object).ToArray()
     End Function
@@ -41,9 +42,7 @@ Public Class FindTests
             Assert.Empty(Search(form, "Garden", Sub(o) o.chkCaseSensative.Checked = True))
             Assert.Equal(3, Search(form, "Garden", Sub(o) o.chkCaseSensative.Checked = False).Length)
             ' A books option searches only the books it names.
-            Dim finder As New Searcher
-            finder.StartSearch("river", "#words:any;#books:exodus,leviticus", form)
-            Assert.Equal(New Object() {"Exodus 1:2"}, form.lstSearchResults.Items.Cast(Of Object).ToArray())
+            Assert.Equal(New Object() {"Exodus 1:2"}, Search(form, "river", Sub(o) o.opAnyWord.Checked = True, ";#books:exodus,leviticus"))
         End Using
     End Sub
 
