@@ -133,9 +133,8 @@ Public Class Searcher
             If WordsToSearch <> WordSearchTypes.Exact Then
                 For i = 0 To words.Length - 1
                     If words(i).Length < 3 Then
-                        ' 36 is vbYesNo plus vbQuestion; a word the user agrees to drop becomes ""
-                        ' and gets no keyword below.
-                        If MsgBox("'" & words(i) & "' is not a neccessary search word, remove it?", 36) = vbYes Then
+                        ' A word the user agrees to drop becomes "" and gets no keyword below.
+                        If MsgBox("'" & words(i) & "' is not a neccessary search word, remove it?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = vbYes Then
                             words(i) = ""
                         End If
                     End If
