@@ -2,7 +2,6 @@ Imports System
 Imports System.Data.SqlClient
 Imports System.Web.HttpUtility
 Imports System.Windows.Forms
-Imports eWord.Enumerations
 
 
 ''' <summary>
