@@ -174,8 +174,6 @@ BeginSearch:
     End Function
 
     Public Function SearchLibrary(ByVal dataform As frmBible) As Boolean
-        Dim success As Boolean = False
-        Dim verse_result As String
         Dim selection As String
 
         dataform.lstSearchResults.Items.Clear()
@@ -187,7 +185,6 @@ BeginSearch:
         Dim iChapter As Integer
         Dim verseX As String
         Dim iVerse As Integer
-        Dim ChapterBounds As Integer
         Dim verse_bounds As Integer
 
         ' Book indexes start at 1, so entry 0 of BooksOfBible is never searched.
@@ -322,9 +319,7 @@ BeginSearch:
                 constrainedword = constrainedword.Insert(constrainedword.Length, " ")
             End If
 
-            Dim word As String = constrainedword
-
-            If InStr(SearchString, word, cpm) Then
+            If InStr(SearchString, constrainedword, cpm) Then
                 NumberOfMatches = NumberOfMatches + 1
             End If
 

@@ -214,7 +214,6 @@ Public Class frmBible
         Dim theVerse As Integer = CInt(1 + (Bible.GetVerseBounds(theBook, theChapter) - 1) * Rnd())
         Bible.EndRead()
 
-        Dim vRef As String = Bible.BooksOfBible(theBook) & " " & theChapter & ":" & theVerse
         DisplayVerse(theBook, theChapter, theVerse)
 
     End Sub
