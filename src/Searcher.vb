@@ -368,25 +368,19 @@ BeginSearch:
             oldtext = oldtext.Replace(keyword, wordreplacement)
             ' For example, a last occurrence at position 50 gives a start of 30. A result below
             ' zero is raised to 0, and the length is cut to fit the text.
-            Dim len As Integer = InStrRev(oldtext, wordreplacement, -1, CompareMethod.Text)
-            len = len - 20
+            Dim start As Integer = InStrRev(oldtext, wordreplacement, -1, CompareMethod.Text)
+            start = start - 20
 
-            Dim len2 As Object = len
-            If len2 < 0 Then
-                len2 = 0
-            End If
-
-            Dim start As String = len2 + Me.Keywords(0).Length
-            If CDbl(start) > oldtext.Length Then
-                start = oldtext.Length
+            If start < 0 Then
+                start = 0
             End If
 
             Dim textleft As Integer = 40
-            If (len2 + textleft) > oldtext.Length Then
-                textleft = oldtext.Length - len2
+            If (start + textleft) > oldtext.Length Then
+                textleft = oldtext.Length - start
             End If
 
-            Dim newsubstr As String = oldtext.Substring(len2, textleft)
+            Dim newsubstr As String = oldtext.Substring(start, textleft)
 
             Return "..." & newsubstr & "..."
         End If
